@@ -1,0 +1,60 @@
+Public Class ComponentFrame
+
+    Private DontMoveMe
+
+
+    Private OriginalTitle
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+    End Sub
+
+    ''' <summary>
+    ''' Fields show coordinates offset by 127 left and 90 top, and SetBounds adds them back, so Left
+    ''' 0, Top 0 puts the window at screen (127, 90). Empty or non-numeric text makes CInt throw.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetButton.Click
+        Dim Top As Boolean
+        Dim Left As Boolean
+        ' Accepts Top of zero or more with Height under 500; Left and Width are checked the same
+        ' way against 750.
+        If (CInt(TopCoord.Text) + 90) > 89 And CInt(HeightCoord.Text) < 500 Then
+            Top = True
+        End If
+        If (CInt(LeftCoord.Text) + 127) > 127 And CInt(WidthCoord.Text) < 750 Then
+            Left = True
+        End If
+        If Top And Left Then
+        SetBounds(CInt(LeftCoord.Text) + 127, CInt(TopCoord.Text) + 90, CInt(WidthCoord.Text), CInt(HeightCoord.Text))
+        Else MsgBox("The coordinants or size ther you entered are invalid")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' SetBounds raises this and SizeChanged, which rewrite the fields without the offsets.
+    ''' </summary>
+    Private Sub ComponentFrame_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LocationChanged
+        TopCoord.Text = CInt(Top - 90)
+        LeftCoord.Text = CInt(Left - 127)
+        WidthCoord.Text = CInt(Width)
+        HeightCoord.Text = CInt(Height)
+        Text = "(" & CInt(Top - 90) & "," & CInt(Left - 127) & ")" & "(" & CInt(Width) & "," & CInt(Height) & ")"
+    End Sub
+
+    Private Sub ComponentFrame_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
+        TopCoord.Text = CInt(Top - 90)
+        LeftCoord.Text = CInt(Left - 127)
+        WidthCoord.Text = CInt(Width)
+        HeightCoord.Text = CInt(Height)
+        Text = "(" & CInt(Top - 90) & "," & CInt(Left - 127) & ")" & "(" & CInt(Width) & "," & CInt(Height) & ")"
+    End Sub
+
+    Private Sub ComponentFrame_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+        Text = "(" & CInt(Top - 90) & "," & CInt(Left - 127) & ")" & "(" & CInt(Width) & "," & CInt(Height) & ")"
+    End Sub
+
+End Class

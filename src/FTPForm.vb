@@ -1,0 +1,89 @@
+Imports CHILKATFTPLib
+Partial Public Class FTPForm
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    Private Sub FTPForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        txtProgress.Text = "Enter Server, User and Password"
+        ftpdirectory.Text = WebCast.WebName
+    End Sub
+
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        On Error Resume Next
+        Dim ftp As New ChilkatFTPClass
+        Dim i As Long
+        Dim resultFromDefaultDir As Boolean
+        Dim defaultDir As String
+        Dim remoteDirectory As String = ftpdirectory.Text
+
+        defaultDir = "c:\webcastmaker\webcasts\"
+
+        txtProgress.Text = "Begin Transfer "
+        txtProgress.Update()
+
+        If FreeWebcast.Checked Then
+            ftp.Hostname = "ftp.streamhost.example"
+            ftp.Username = "<ftp-user>"
+            ftp.Password = "<ftp-password>"
+
+            remoteDirectory = "streamhost.example/webcasts/" & WebCast.WebName
+        Else
+
+
+            ftp.Hostname = txtServer.Text
+            ftp.Username = txtUser.Text
+            ftp.Password = txtPassword.Text
+
+        End If
+        ftp.Connect()
+        If ftp.IsConnected Then
+            txtProgress.Text = "Connected to " & ftp.Hostname
+            txtProgress.Update()
+            i = ftp.ChangeRemoteDir(remoteDirectory)
+            If i = 1 Then
+                resultFromDefaultDir = True
+                i = ftp.DeleteMatching("*.*")
+            End If
+            If resultFromDefaultDir Then
+                i = ftp.ChangeRemoteDir(remoteDirectory)
+                txtProgress.Text = "Updating files for  " & WebCast.WebName
+                txtProgress.Update()
+            Else
+                i = ftp.CreateRemoteDir(remoteDirectory)
+                i = ftp.ChangeRemoteDir(remoteDirectory)
+                txtProgress.Text = "Transferring Webcast (this may take a while)"
+                txtProgress.Update()
+
+            End If
+            i = ftp.MPutFiles("C:\webcastmaker\webcasts\" & WebCast.WebName & "\")
+
+            ftp.Disconnect()
+            txtProgress.Text = "Transfer Complete "
+            txtProgress.Update()
+        Else
+            txtProgress.Text = "Connect Failure verify above values "
+            txtProgress.Update()
+        End If
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub FreeWebcast_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FreeWebcast.CheckedChanged
+        If FreeWebcast.CheckState = CheckState.Checked Then
+            MsgBox("Your webcast will be located at http://www.streamhost.example/webcasts/" & WebCast.WebName & "/launchme.html")
+        End If
+    End Sub
+
+End Class
