@@ -61,7 +61,7 @@ Partial Public Class GetSlidesForm
         OpenFileDialog1.Multiselect = True
         OpenFileDialog1.Filter = Filter
         OpenFileDialog1.FilterIndex = 1
-        If ("AOK" <> GetSetting("oblebex", "wishlist", "mylist")) Then
+        If ("AOK" <> GetSetting("microgames", "wishlist", "mylist")) Then
             MsgBox("For only $49.95, you can register WebcastMaker.  Then you can use an unlimited number of slides.  Press OK to continue adding up to 4 slides.", MsgBoxStyle.Information, "Unregistered - 4 slide limitation")
         End If
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
@@ -99,7 +99,7 @@ Partial Public Class GetSlidesForm
         SlideNameArray = ""
         ' When unregistered, only the first four items are kept. The list is sorted and times are
         ' zero-padded to four digits, so these are the four earliest times.
-        If SlideList.Items.Count > 4 AndAlso ("AOK" <> GetSetting("oblebex", "wishlist", "mylist")) Then
+        If SlideList.Items.Count > 4 AndAlso ("AOK" <> GetSetting("microgames", "wishlist", "mylist")) Then
             MsgBox("When you purchase WebcastMaker for only $49.95, you will receive a registration code that will let you have more than 4 slides.", MsgBoxStyle.OKOnly + MsgBoxStyle.Critical, "Unregistered")
             For i = 0 To 3
                 TempSlideTime = SlideList.Items(i)
