@@ -65,7 +65,7 @@ Partial Public Class FTPForm
                 txtProgress.Update()
 
             End If
-            i = ftp.MPutFiles("C:\webcastmaker\webcasts\" & WebCast.WebName & "\")
+            i = ftp.MPutFiles(WebCast.LocalPath("c:\melsanex\webcasts\" & WebCast.WebName & "\"))
 
             ftp.Disconnect()
             txtProgress.Text = "Transfer Complete "

@@ -15,11 +15,15 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' This is the ANSI entry point. Passing 0 for the security attributes gives the folder the
-    ''' default security.
+    ''' Makes the folder with System.IO in place of kernel32's CreateDirectoryA, which only Windows
+    ''' has. Like that call it returns 0 for a folder that already exists; the security attributes
+    ''' are not used.
     ''' </summary>
-    Private Declare Function CreateDirectory& Lib "kernel32" Alias "CreateDirectoryA" _
-                     (ByVal lpPathName$, ByVal lpSecurityAttributes&)
+    Private Function CreateDirectory(ByVal lpPathName As String, ByVal lpSecurityAttributes As Long) As Long
+        If Directory.Exists(lpPathName) Then Return 0
+        Directory.CreateDirectory(lpPathName)
+        Return 1
+    End Function
 
     'GLOBALS
     Dim CID As String = "MelsaNex"
@@ -117,7 +121,7 @@ Public Class Form1
         InitEverything(True)
         Filter = "MelsaNex Files (*.css)|*.css|*.wdf"
         Filter = Filter & "Flash Movies (*.swf)|*.swf"
-        OpenFileDialog.InitialDirectory = "c:\melsanex\webcasts"
+        OpenFileDialog.InitialDirectory = WebCast.LocalPath("c:\melsanex\webcasts")
         OpenFileDialog.Filter = Filter
         OpenFileDialog.FilterIndex = 1
         'Display DIalog
@@ -367,10 +371,13 @@ Public Class Form1
         ReDim bytBuffer((LOF(1) - 1))
         FileGet(Pos, bytBuffer)
 
-        ' ASCII decoding turns every byte above 127 into a question mark. Names and paths that
-        ' hold such characters change when they are loaded.
-        MyString = System.Text.Encoding.ASCII.GetString(bytBuffer)
+        ' SaveAndPreview writes the file with File.CreateText, which is UTF-8, so it is read back
+        ' as UTF-8.
+        MyString = System.Text.Encoding.UTF8.GetString(bytBuffer)
         FileClose(Pos)
+        ' The file names its background, slides and banners by name alone: they are found in its
+        ' folder, as a Windows open dialog leaves it the current one.
+        Directory.SetCurrentDirectory(Path.GetDirectoryName(Path.GetFullPath(FileName)))
         'NOW Set IT
         For Each NewString In MyString.Split("&")
             'NOW Get '&" and YOU KNOW WHAT TO DO
@@ -620,39 +627,47 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Returns the text after the last backslash, or the whole string when there is none. Example:
+    ''' Returns the text after the last backslash or slash, or the whole string when there is none. Example:
     ''' "C:\a\b.jpg" gives "b.jpg".
     ''' </summary>
     Private Function GetFileName(ByVal thefullfilename As String) As String
         Dim portions
         Dim filename As String = ""
 
-        portions = Split(thefullfilename, "\")
+        portions = Split(thefullfilename.Replace("/", "\"), "\")
         filename = portions(UBound(portions))
         GetFileName = filename
     End Function
 
     ''' <summary>
-    ''' CreateDirectoryA makes only the last level of a path, so each level is created in turn. A
-    ''' folder that already exists makes the call fail, and the result is not checked. With an empty
-    ''' event name, the last call repeats the webcasts folder.
+    ''' Each level is created in turn. A folder that already exists makes the call fail, and the
+    ''' result is not checked. SaveAndPreview sets the event name from the name box first.
     ''' </summary>
     Private Function VBCreateDir()
         Me.Cursor = Cursors.WaitCursor
         Dim PathName As String
 
         PathName = "C:\melsanex"
-        CreateDirectory(PathName, 0)
+        CreateDirectory(WebCast.LocalPath(PathName), 0)
 
         PathName = "C:\melsanex\webcasts\"
-        CreateDirectory(PathName, 0)
+        CreateDirectory(WebCast.LocalPath(PathName), 0)
 
         PathName = "C:\melsanex\webcasts\" & DatEventName
-        CreateDirectory(PathName, 0)
+        CreateDirectory(WebCast.LocalPath(PathName), 0)
 
         Me.Cursor = Cursors.Default
 
     End Function
+
+    ''' <summary>
+    ''' Copies a file into the webcast folder under the given name. A file already in its place, as
+    ''' when a loaded webcast is saved again under its own name, is left alone.
+    ''' </summary>
+    Private Sub CopyIntoWebcast(ByVal Source As String, ByVal Name As String)
+        Dim Target As String = WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\" & Name)
+        If Path.GetFullPath(Source) <> Path.GetFullPath(Target) Then System.IO.File.Copy(Source, Target, True)
+    End Sub
 
     Private Sub Preview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Preview.Click
         'Save
@@ -660,7 +675,7 @@ Public Class Form1
         SaveAndPreview()
         ' Errors are skipped, so if the save fails the browser may open an older launchme.html or
         ' nothing at all.
-        Process.Start("c:\melsanex\webcasts\" & DatEventName & "\launchme.html")
+        WebCast.OpenPage(WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\launchme.html"))
     End Sub
 
     Sub SaveAndPreview()
@@ -672,38 +687,37 @@ Public Class Form1
         Dim WriteDataFile As System.IO.StreamWriter
         Dim CurrentData As String = ""
 
-
+        DatEventName = WebCastName.Text
+        WebCast.WebName = WebCastName.Text
         VBCreateDir()
         ' From here on a failing copy, delete or write is skipped and the next step runs. Nothing
         ' reports a missing install file.
         On Error Resume Next
-        System.IO.File.Copy("c:\melsanex\install_files\launch.swf", "c:\melsanex\webcasts\" & DatEventName & "\launch.swf", True)
-        System.IO.File.Copy("c:\melsanex\install_files\webentation.swf", "c:\melsanex\webcasts\" & DatEventName & "\webentation.swf", True)
-        System.IO.File.Copy("c:\melsanex\install_files\webentationsplus.swf", "c:\melsanex\webcasts\" & DatEventName & "\webentationsplus.swf", True)
-        System.IO.File.Copy("c:\melsanex\install_files\launchme.html", "c:\melsanex\webcasts\" & DatEventName & "\launchme.html", True)
-        System.IO.File.Copy("c:\melsanex\install_files\masterplayer.html", "c:\melsanex\webcasts\" & DatEventName & "\masterplayer.html", True)
-        System.IO.File.Copy("c:\melsanex\install_files\miniloader.swf", "c:\melsanex\webcasts\" & DatEventName & "\miniloader.swf", True)
+        System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\launch.swf"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\launch.swf"), True)
+        System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\webentation.swf"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\webentation.swf"), True)
+        System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\webentationsplus.swf"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\webentationsplus.swf"), True)
+        System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\launchme.html"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\launchme.html"), True)
+        System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\masterplayer.html"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\masterplayer.html"), True)
+        System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\miniloader.swf"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\miniloader.swf"), True)
         ' The server pages and the database are copied only for the live slide modes.
         If CBool(IsSlowLiveSlide) = True Or CBool(IsFastLiveSlide) = True Then
-            System.IO.File.Copy("c:\melsanex\install_files\flashchatpoll.asp", "c:\melsanex\webcasts\" & DatEventName & "\flashchatpoll.asp", True)
-            System.IO.File.Copy("c:\melsanex\install_files\getcurrentslide.asp", "c:\melsanex\webcasts\" & DatEventName & "\getcurrentslide.asp", True)
-            System.IO.File.Copy("c:\melsanex\install_files\getslide.asp", "c:\melsanex\webcasts\" & DatEventName & "\getslide.asp", True)
-            System.IO.File.Copy("c:\melsanex\install_files\loadconfiguration.asp", "c:\melsanex\webcasts\" & DatEventName & "\loadconfiguration.asp", True)
-            System.IO.File.Copy("c:\melsanex\install_files\loadslideinfo.asp", "c:\melsanex\webcasts\" & DatEventName & "\loadslideinfo.asp", True)
-            System.IO.File.Copy("c:\melsanex\install_files\sendslide.asp", "c:\melsanex\webcasts\" & DatEventName & "\sendslide.asp", True)
-            System.IO.File.Copy("c:\melsanex\install_files\slideshowdata.asp", "c:\melsanex\webcasts\" & DatEventName & "\slideshowdata.asp", True)
-            System.IO.File.Copy("c:\melsanex\install_files\webchatpoll.asp", "c:\melsanex\webcasts\" & DatEventName & "\webchatpoll.asp", True)
-            System.IO.File.Copy("c:\melsanex\install_files\webchatsend.asp", "c:\melsanex\webcasts\" & DatEventName & "\webchatsend.asp", True)
-            System.IO.File.Copy("c:\melsanex\install_files\liveslide.swf", "c:\melsanex\webcasts\" & DatEventName & "\liveslide.swf", True)
-            System.IO.File.Copy("c:\melsanex\install_files\webchat.swf", "c:\melsanex\webcasts\" & DatEventName & "\webchat.swf", True)
-            System.IO.File.Copy("c:\melsanex\install_files\webchat.html", "c:\melsanex\webcasts\" & DatEventName & "\webchat.html", True)
-            System.IO.File.Copy("c:\melsanex\install_files\LiveSlideControl.html", "c:\melsanex\webcasts\" & DatEventName & "\LiveSlideControl.html", True)
-            System.IO.File.Copy("c:\melsanex\install_files\webentations.mdb", "c:\melsanex\webcasts\" & DatEventName & "\webentations.mdb", True)
-            System.IO.File.Copy("c:\melsanex\install_files\miniloader.swf", "c:\melsanex\webcasts\" & DatEventName & "\miniloader.swf", True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\flashchatpoll.asp"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\flashchatpoll.asp"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\getcurrentslide.asp"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\getcurrentslide.asp"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\getslide.asp"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\getslide.asp"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\loadconfiguration.asp"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\loadconfiguration.asp"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\loadslideinfo.asp"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\loadslideinfo.asp"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\sendslide.asp"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\sendslide.asp"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\slideshowdata.asp"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\slideshowdata.asp"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\webchatpoll.asp"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\webchatpoll.asp"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\webchatsend.asp"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\webchatsend.asp"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\liveslide.swf"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\liveslide.swf"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\webchat.swf"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\webchat.swf"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\webchat.html"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\webchat.html"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\LiveSlideControl.html"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\LiveSlideControl.html"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\webentations.mdb"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\webentations.mdb"), True)
+            System.IO.File.Copy(WebCast.LocalPath("c:\melsanex\install_files\miniloader.swf"), WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\miniloader.swf"), True)
         End If
 
-        DatEventName = WebCastName.Text
-        WebCast.WebName = WebCastName.Text
         Dim MyCounter As Integer
         Dim NewBackGroundImage As String
 
@@ -711,11 +725,10 @@ Public Class Form1
             Dim tmpimage As String
             tmpimage = DatBackgroundImage.ToLower
             tmpimage = tmpimage.Replace(".swf", ".jpg")
-            System.IO.File.Copy(DatBackgroundImage, "c:\melsanex\webcasts\" & DatEventName & "\" & GetFileName(tmpimage), True)
-            System.IO.File.Copy(DatBackgroundImage, "c:\melsanex\webcasts\" & DatEventName & "\" & GetFileName(DatBackgroundImage), True)
+            CopyIntoWebcast(tmpimage, GetFileName(tmpimage))
+            CopyIntoWebcast(DatBackgroundImage, GetFileName(DatBackgroundImage))
         Else
-            System.IO.File.Delete("c:\melsanex\webcasts\" & DatEventName & "\" & GetFileName(DatBackgroundImage))
-            System.IO.File.Copy(DatBackgroundImage, "c:\melsanex\webcasts\" & DatEventName & "\" & GetFileName(DatBackgroundImage), True)
+            CopyIntoWebcast(DatBackgroundImage, GetFileName(DatBackgroundImage))
         End If
         ' The copy loop below must run before the Array.Reverse further down, while the names are
         ' still at the odd indexes. An empty slide list splits to one empty item, so the loop does
@@ -724,12 +737,12 @@ Public Class Form1
 
         'ALL New files get copied to file
         For MyCounter = 1 To SlideNameArray.Length - 1 Step 2
-            System.IO.File.Copy(SlideNameArray(MyCounter), "c:\melsanex\webcasts\" & DatEventName & "\" & GetFileName(SlideNameArray(MyCounter)), True)
+            CopyIntoWebcast(SlideNameArray(MyCounter), GetFileName(SlideNameArray(MyCounter)))
         Next MyCounter
         'Banners Copied
-        System.IO.File.Copy(DatBanner1Image, "c:\melsanex\webcasts\" & DatEventName & "\" & GetFileName(DatBanner1Image), True)
+        CopyIntoWebcast(DatBanner1Image, GetFileName(DatBanner1Image))
         ' An empty banner path makes its copy fail, and the error is skipped.
-        System.IO.File.Copy(DatBanner2Image, "c:\melsanex\webcasts\" & DatEventName & "\" & GetFileName(DatBanner2Image), True)
+        CopyIntoWebcast(DatBanner2Image, GetFileName(DatBanner2Image))
 
         'Now Publish Values
 
@@ -936,7 +949,7 @@ Public Class Form1
         CurrentData = CurrentData & "slidecoords=" + DatPlayerPassword + "&"
         CurrentData = CurrentData & "videocoords=" + DatPusherPassword + "&"
 
-        WriteDataFile = System.IO.File.CreateText("c:\melsanex\webcasts\" & DatEventName & "\melsanex.css")
+        WriteDataFile = System.IO.File.CreateText(WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\melsanex.css"))
 
         WriteDataFile.Write(CurrentData)
         WriteDataFile.Close()
@@ -1033,7 +1046,7 @@ Public Class Form1
         InitEverything(True)
         Filter = "Webentation Files (*.css)|*.css|*.wdf"
         Filter = Filter & "Flash Movies (*.swf)|*.swf"
-        OpenFileDialog.InitialDirectory = "c:\melsanex\templates"
+        OpenFileDialog.InitialDirectory = WebCast.LocalPath("c:\melsanex\templates")
         ' Multiselect stays on for later uses of the shared dialog. Only the first chosen file,
         ' FileName, is read.
         OpenFileDialog.Multiselect = True
@@ -1066,7 +1079,7 @@ Public Class Form1
         ' Every failing step is skipped. If the template cannot be read, an empty
         ' masterplayer.html is still written.
         On Error Resume Next
-        FileObject1 = New StreamReader("c:\melsanex\install_files\mp2.mpf")
+        FileObject1 = New StreamReader(WebCast.LocalPath("c:\melsanex\install_files\mp2.mpf"))
         CurrentData = FileObject1.ReadToEnd()
         FileObject1.Close()
         S1 = "<PARAM NAME=""filename"" VALUE=""" + DatVideoURL + """>"
@@ -1077,7 +1090,7 @@ Public Class Form1
         ' the template text differs, the page has no position and no error is raised. The top and
         ' left are the background-relative values set earlier in SaveAndPreview.
         CurrentData = CurrentData.Replace("ID=""MediaPlayer"" style=""position:absolute;", "ID=""MediaPlayer"" style=""position:absolute;top:" & DatVideoTop & ";left:" & DatVideoLeft & ";")
-        FileObject = New StreamWriter("c:\melsanex\webcasts\" & DatEventName & "\masterplayer.html")
+        FileObject = New StreamWriter(WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\masterplayer.html"))
         FileObject.Write(CurrentData)
         FileObject.Close()
 
@@ -1089,10 +1102,10 @@ Public Class Form1
         Dim FileObject1 As StreamReader
         Dim S1, S2, S3, S4, S5, CurrentData As String
         On Error Resume Next
-        FileObject1 = New StreamReader("c:\melsanex\install_files\mp1.mpf")
+        FileObject1 = New StreamReader(WebCast.LocalPath("c:\melsanex\install_files\mp1.mpf"))
         CurrentData = FileObject1.ReadToEnd()
         FileObject1.Close()
-        FileObject = New StreamWriter("c:\melsanex\webcasts\" & DatEventName & "\masterplayer.html")
+        FileObject = New StreamWriter(WebCast.LocalPath("c:\melsanex\webcasts\" & DatEventName & "\masterplayer.html"))
         FileObject.Write(CurrentData)
         FileObject.Close()
     End Sub

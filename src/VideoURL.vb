@@ -44,7 +44,7 @@ Public Class VideoURL
         If VideoURLText.Text.IndexOf("://") < 0 Then
             MsgBox("You need to enter a URL in the format: HTTP://somesite.somevideo")
         Else
-            System.Diagnostics.Process.Start(VideoURLText.Text)
+            WebCast.OpenPage(VideoURLText.Text)
         End If
     End Sub
 End Class
