@@ -22,10 +22,14 @@ Public Class SaveLoadTests
 
     <Fact>
     Sub FirstSaveOfANewWebcastMakesItsFolder()
+        Dim picture As String = MakeJpeg(Path.Combine(Home, "fresh", "stage.jpg"))
         Dim main = StartForm1()
         main.WebCastName.Text = "Fresh"
+        Pick(picture)
+        main.GetBackGroundImage.PerformClick()
         main.MakeCD.PerformClick()
-        Assert.StartsWith("&name=Fresh&backgroundimage=&", File.ReadAllText(Path.Combine(Saved("Fresh"), "melsanex.css")))
+        Assert.StartsWith("&name=Fresh&backgroundimage=stage.jpg&", File.ReadAllText(Path.Combine(Saved("Fresh"), "melsanex.css")))
+        Assert.Equal(File.ReadAllBytes(picture), File.ReadAllBytes(Path.Combine(Saved("Fresh"), "stage.jpg")))
         Assert.True(File.Exists(Path.Combine(Saved("Fresh"), "launchme.html")))
         main.Close()
     End Sub
