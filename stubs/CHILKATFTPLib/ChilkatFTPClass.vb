@@ -28,7 +28,6 @@ Namespace CHILKATFTPLib
         ''' <summary>Returns 1 when the remote folder is now the current one, 0 otherwise.</summary>
         Public Function ChangeRemoteDir(ByVal dir As String) As Integer
             Try
-                If Not client.DirectoryExists(dir) Then Return 0
                 client.SetWorkingDirectory(dir)
                 Return 1
             Catch
