@@ -71,17 +71,8 @@ Module Ui
         Return main
     End Function
 
-    Function Find(Of T As Control)(ByVal parent As Control, Optional ByVal text As String = Nothing) As T
-        For Each c As Control In parent.Controls
-            If TypeOf c Is T AndAlso (text Is Nothing OrElse c.Text.Replace("&", "") = text) Then Return c
-            Dim inner As T = Find(Of T)(c, text)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
-    End Function
-
     Sub Click(ByVal dialog As Form, ByVal text As String)
-        Find(Of Button)(dialog, text).PerformClick()
+        All(Of Button)(dialog).First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
     End Sub
 
     ''' <summary>The text of a message box.</summary>
