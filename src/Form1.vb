@@ -102,8 +102,7 @@ Public Class Form1
                 ' same name next to it. That file must exist.
                 If DatBackgroundImage.ToLower.IndexOf(".swf") > -1 Then
                     Dim tmpimage As String
-                    tmpimage = DatBackgroundImage.ToLower
-                    tmpimage = tmpimage.Replace(".swf", ".jpg")
+                    tmpimage = Replace(DatBackgroundImage, ".swf", ".jpg", Compare:=CompareMethod.Text)
                     BackGroundImageForm.MyBackGround.Image = Image.FromFile(tmpimage)
                 Else
                     BackGroundImageForm.MyBackGround.Image = Image.FromFile(DatBackgroundImage)
@@ -535,8 +534,7 @@ Public Class Form1
             BackGroundImageForm.Top = 67
             If DatBackgroundImage.ToLower.IndexOf(".swf") > -1 Then
                 Dim tmpimage As String
-                tmpimage = DatBackgroundImage.ToLower
-                tmpimage = tmpimage.Replace(".swf", ".jpg")
+                tmpimage = Replace(DatBackgroundImage, ".swf", ".jpg", Compare:=CompareMethod.Text)
                 BackGroundImageForm.MyBackGround.Image = Image.FromFile(tmpimage)
             Else
                 BackGroundImageForm.MyBackGround.Image = Image.FromFile(DatBackgroundImage)
@@ -723,8 +721,7 @@ Public Class Form1
 
         If DatBackgroundImage.ToLower.IndexOf(".swf") > -1 Then
             Dim tmpimage As String
-            tmpimage = DatBackgroundImage.ToLower
-            tmpimage = tmpimage.Replace(".swf", ".jpg")
+            tmpimage = Replace(DatBackgroundImage, ".swf", ".jpg", Compare:=CompareMethod.Text)
             CopyIntoWebcast(tmpimage, GetFileName(tmpimage))
             CopyIntoWebcast(DatBackgroundImage, GetFileName(DatBackgroundImage))
         Else

@@ -24,12 +24,12 @@ Public Class LayoutTests
 
     <Fact>
     Sub BackgroundImageShowsTheJpegOrTheJpegBesideAFlashMovie()
-        Dim dir As String = Path.Combine(Home, "pictures")
+        Dim dir As String = Path.Combine(Home, "In")
         Dim jpeg As String = MakeJpeg(Path.Combine(dir, "stage.jpg"))
-        MakeJpeg(Path.Combine(dir, "movie.jpg"))
-        File.WriteAllText(Path.Combine(dir, "movie.swf"), "FWS")
+        MakeJpeg(Path.Combine(dir, "Intro.jpg"))
+        File.WriteAllText(Path.Combine(dir, "Intro.swf"), "FWS")
         Dim main = StartForm1()
-        For Each picked As String In {jpeg, Path.Combine(dir, "movie.swf")}
+        For Each picked As String In {jpeg, Path.Combine(dir, "Intro.swf")}
             Pick(picked)
             main.GetBackGroundImage.PerformClick()
             Dim back As BackGroundForm = Field(main, "BackGroundImageForm")
@@ -37,6 +37,17 @@ Public Class LayoutTests
             Assert.True(back.Visible)
         Next
         Assert.True(main.ChooseComponents.Enabled)
+        main.WebCastName.Text = "Flash"
+        main.MakeCD.PerformClick()
+        main.Close()
+        Dim saved As String = Path.Combine(Home, "melsanex", "webcasts", "Flash")
+        For Each part As String In {"Intro.swf", "Intro.jpg"}
+            Assert.Equal(File.ReadAllBytes(Path.Combine(dir, part)), File.ReadAllBytes(Path.Combine(saved, part)))
+        Next
+        main = StartForm1()
+        Pick(Path.Combine(saved, "melsanex.css"))
+        main.LoadWebcast.PerformClick()
+        Assert.Equal(New Size(40, 30), CType(Field(main, "BackGroundImageForm"), BackGroundForm).MyBackGround.Image.Size)
         main.Close()
     End Sub
 
