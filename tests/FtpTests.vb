@@ -35,7 +35,7 @@ Public Class FtpTests
                 Dim ftp As FTPForm = Upload(main, "secret")
                 Assert.Equal("Sent", ftp.ftpdirectory.Text)
                 Assert.Equal("Transfer Complete ", ftp.txtProgress.Text)
-                Assert.Equal(names(Path.Combine(Home, "melsanex", "webcasts", "Sent")), names(Path.Combine(root, "Sent")))
+                Assert.Equal(names(SaveLoadTests.Saved("Sent")), names(Path.Combine(root, "Sent")))
                 Dim seen As New List(Of String)
                 Note(seen)
                 ftp.FreeWebcast.Checked = True
@@ -43,7 +43,7 @@ Public Class FtpTests
 
                 File.WriteAllText(Path.Combine(root, "Sent", "stale.txt"), "old")
                 Assert.Equal("Transfer Complete ", Upload(main, "secret").txtProgress.Text)
-                Assert.Equal(names(Path.Combine(Home, "melsanex", "webcasts", "Sent")), names(Path.Combine(root, "Sent")))
+                Assert.Equal(names(SaveLoadTests.Saved("Sent")), names(Path.Combine(root, "Sent")))
 
                 Assert.Equal("Connect Failure verify above values ", Upload(main, "wrong").txtProgress.Text)
                 main.Close()

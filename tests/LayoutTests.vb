@@ -40,7 +40,7 @@ Public Class LayoutTests
         main.WebCastName.Text = "Flash"
         main.MakeCD.PerformClick()
         main.Close()
-        Dim saved As String = Path.Combine(Home, "melsanex", "webcasts", "Flash")
+        Dim saved As String = SaveLoadTests.Saved("Flash")
         For Each part As String In {"Intro.swf", "Intro.jpg"}
             Assert.Equal(File.ReadAllBytes(Path.Combine(dir, part)), File.ReadAllBytes(Path.Combine(saved, part)))
         Next

@@ -16,7 +16,7 @@ Public Class SaveLoadTests
         Return css
     End Function
 
-    Private Shared Function Saved(ByVal name As String) As String
+    Friend Shared Function Saved(ByVal name As String) As String
         Return Path.Combine(Home, "melsanex", "webcasts", name)
     End Function
 
