@@ -25,7 +25,7 @@ Public Class ComponentFrame
         If (CInt(TopCoord.Text) + 90) > 89 And CInt(HeightCoord.Text) < 500 Then
             Top = True
         End If
-        If (CInt(LeftCoord.Text) + 127) > 127 And CInt(WidthCoord.Text) < 750 Then
+        If (CInt(LeftCoord.Text) + 127) > 126 And CInt(WidthCoord.Text) < 750 Then
             Left = True
         End If
         If Top And Left Then

@@ -107,6 +107,10 @@ Public Class LayoutTests
         Assert.Equal("(20,10)(300,200)", slides.Text)
         slides.Location = New Point(150, 100)
         Assert.Equal({"10", "23"}, {slides.TopCoord.Text, slides.LeftCoord.Text})
+        slides.LeftCoord.Text = "0"
+        slides.TopCoord.Text = "0"
+        slides.SetButton.PerformClick()
+        Assert.Equal(New Point(127, 90), slides.Location)
         main.Close()
     End Sub
 
