@@ -148,6 +148,7 @@ Partial Public Class GetSlidesForm
 
     Private Sub SlideList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SlideList.DoubleClick
         On Error Resume Next
+        If SlideList.SelectedIndex < 0 Then Exit Sub
         Dim ThisTime As New SlideTimeWindow
         Dim Tempdata, SlideTime, SlideName As String
         Tempdata = SlideList.SelectedItem
@@ -161,6 +162,7 @@ Partial Public Class GetSlidesForm
         ThisTime.SlideTime.Text = SlideTime
         ThisTime.ShowDialog()
         SlideTime = ThisTime.SlideTime.Text
+        ThisTime.Dispose()
         SlideList.Items.Add(FormatData(SlideTime, SlideName))
         TempSlideName = FormatData(SlideTime, SlideName)
     End Sub
@@ -271,6 +273,7 @@ Partial Public Class GetSlidesForm
                 TempPDialog.ShowDialog()
                 MyPlayerPassword = TempPDialog.LocalPlayerPassword
                 MyPusherPassword = TempPDialog.LocalPusherPassword
+                TempPDialog.Dispose()
             End If
         Else
             ' Unticking the box clears both passwords.

@@ -29,6 +29,7 @@ Partial Class SlideTimeWindow
         'SlideTime
         '
         Me.SlideTime.Location = New System.Drawing.Point(8, 8)
+        Me.SlideTime.MaxLength = 4
         Me.SlideTime.Name = "SlideTime"
         Me.SlideTime.Size = New System.Drawing.Size(72, 20)
         Me.SlideTime.TabIndex = 1

@@ -69,8 +69,9 @@ Public Class DialogTests
                               CType(t, SlideTimeWindow).OkButton.PerformClick()
                           End Sub)
                    Raise(s.SlideList, "OnDoubleClick")
-                   listed.AddRange(s.SlideList.Items.Cast(Of String))
                    s.SlideList.ClearSelected()
+                   Raise(s.SlideList, "OnDoubleClick")
+                   listed.AddRange(s.SlideList.Items.Cast(Of String))
                    s.SlideList.SelectedItem = "0000 " & c
                    s.DeleteSlide.PerformClick()
                    s.Done.PerformClick()
