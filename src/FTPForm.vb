@@ -23,6 +23,7 @@ Partial Public Class FTPForm
         Dim ftp As New ChilkatFTPClass
         Dim i As Long
         Dim resultFromDefaultDir As Boolean
+        Dim Failed As Boolean
         Dim defaultDir As String
         Dim remoteDirectory As String = ftpdirectory.Text
 
@@ -53,6 +54,7 @@ Partial Public Class FTPForm
             If i = 1 Then
                 resultFromDefaultDir = True
                 i = ftp.DeleteMatching("*.*")
+                Failed = i < 0
             End If
             If resultFromDefaultDir Then
                 i = ftp.ChangeRemoteDir(remoteDirectory)
@@ -61,14 +63,19 @@ Partial Public Class FTPForm
             Else
                 i = ftp.CreateRemoteDir(remoteDirectory)
                 i = ftp.ChangeRemoteDir(remoteDirectory)
+                Failed = i <> 1
                 txtProgress.Text = "Transferring Webcast (this may take a while)"
                 txtProgress.Update()
 
             End If
-            i = ftp.MPutFiles(WebCast.LocalPath("c:\melsanex\webcasts\" & WebCast.WebName & "\"))
+            If Not Failed Then i = ftp.MPutFiles(WebCast.LocalPath("c:\melsanex\webcasts\" & WebCast.WebName & "\"))
 
             ftp.Disconnect()
-            txtProgress.Text = "Transfer Complete "
+            If Failed Or i < 0 Then
+                txtProgress.Text = "Transfer Failed "
+            Else
+                txtProgress.Text = "Transfer Complete "
+            End If
             txtProgress.Update()
         Else
             txtProgress.Text = "Connect Failure verify above values "

@@ -11,22 +11,29 @@ Public Class FtpTests
         Return ftp
     End Function
 
+    ''' <summary>Debian's pyftpdlib on 127.0.0.1:21 serving the folder to caster/secret, ready for a
+    ''' connect; rights "-w " lets the account write, "" keeps it read-only.</summary>
+    Private Shared Function Serve(ByVal root As String, ByVal rights As String) As Process
+        Dim start As New ProcessStartInfo("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p 21 " & rights & "-d " & root & " -u caster -P secret") With {.UseShellExecute = False, .RedirectStandardError = True}
+        Dim server As Process = Process.Start(start)
+        For i As Integer = 1 To 100
+            Try
+                Using probe As New Net.Sockets.TcpClient("127.0.0.1", 21)
+                End Using
+                Exit For
+            Catch
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        Return server
+    End Function
+
     <Fact>
     Sub UploadFillsTheRemoteFolderAndAWrongPasswordFailsToConnect()
         Dim root As String = Path.Combine(Home, "ftproot")
         Directory.CreateDirectory(root)
-        Dim start As New ProcessStartInfo("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p 21 -w -d " & root & " -u caster -P secret") With {.UseShellExecute = False, .RedirectStandardError = True}
-        Using server As Process = Process.Start(start)
+        Using server As Process = Serve(root, "-w ")
             Try
-                For i As Integer = 1 To 100
-                    Try
-                        Using probe As New Net.Sockets.TcpClient("127.0.0.1", 21)
-                        End Using
-                        Exit For
-                    Catch
-                        Threading.Thread.Sleep(100)
-                    End Try
-                Next
                 Dim main = StartForm1()
                 main.WebCastName.Text = "Sent"
                 main.MakeCD.PerformClick()
@@ -49,6 +56,30 @@ Public Class FtpTests
                 main.Close()
             Finally
                 server.Kill()
+                server.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Sub UploadThatTheServerRefusesAfterTheConnectReportsTheFailure()
+        Dim root As String = Path.Combine(Home, "ftpreadonly")
+        Directory.CreateDirectory(Path.Combine(root, "Refused"))
+        File.WriteAllText(Path.Combine(root, "Refused", "old.txt"), "old")
+        Dim main = StartForm1()
+        main.WebCastName.Text = "Refused"
+        main.MakeCD.PerformClick()
+        Using server As Process = Serve(root, "")
+            Try
+                ' The remote folder exists and its files can't be deleted; then it is missing and
+                ' can't be made.
+                Assert.Equal("Transfer Failed ", Upload(main, "secret").txtProgress.Text)
+                Directory.Delete(Path.Combine(root, "Refused"), True)
+                Assert.Equal("Transfer Failed ", Upload(main, "secret").txtProgress.Text)
+                main.Close()
+            Finally
+                server.Kill()
+                server.WaitForExit()
             End Try
         End Using
     End Sub

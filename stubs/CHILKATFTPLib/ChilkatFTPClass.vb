@@ -43,27 +43,38 @@ Namespace CHILKATFTPLib
             End Try
         End Function
 
-        ''' <summary>Deletes the files of the current remote folder whose names match the wildcard.</summary>
+        ''' <summary>Deletes the files of the current remote folder whose names match the wildcard;
+        ''' returns how many, or -1 when the server refuses.</summary>
         Public Function DeleteMatching(ByVal pattern As String) As Integer
             Dim count As Integer = 0
-            For Each item As FtpListItem In client.GetListing()
-                If item.Type = FtpObjectType.File AndAlso LCase(item.Name) Like LCase(pattern) Then
-                    client.DeleteFile(item.FullName)
-                    count += 1
-                End If
-            Next
+            Try
+                For Each item As FtpListItem In client.GetListing()
+                    If item.Type = FtpObjectType.File AndAlso LCase(item.Name) Like LCase(pattern) Then
+                        client.DeleteFile(item.FullName)
+                        count += 1
+                    End If
+                Next
+            Catch
+                Return -1
+            End Try
             Return count
         End Function
 
         ''' <summary>Uploads the local files that match the path into the current remote folder; a
-        ''' path ending in a separator means all the files of that folder.</summary>
+        ''' path ending in a separator means all the files of that folder. Returns how many, or -1 when
+        ''' a file fails.</summary>
         Public Function MPutFiles(ByVal localPattern As String) As Integer
             Dim pattern As String = Path.GetFileName(localPattern)
             If pattern = "" Then pattern = "*"
             Dim count As Integer = 0
-            For Each file As String In Directory.GetFiles(Path.GetDirectoryName(localPattern), pattern)
-                If client.UploadFile(file, Path.GetFileName(file), FtpRemoteExists.Overwrite) = FtpStatus.Success Then count += 1
-            Next
+            Try
+                For Each file As String In Directory.GetFiles(Path.GetDirectoryName(localPattern), pattern)
+                    If client.UploadFile(file, Path.GetFileName(file), FtpRemoteExists.Overwrite) <> FtpStatus.Success Then Return -1
+                    count += 1
+                Next
+            Catch
+                Return -1
+            End Try
             Return count
         End Function
 
