@@ -87,7 +87,7 @@ Public Class Form1
         If OpenFileDialog.ShowDialog() = DialogResult.OK Then
             DatBackgroundImage = OpenFileDialog.FileName
             'If Image Then DO Display
-            If InStr(LCase(DatBackgroundImage), ".jpg") > -1 Or InStr(LCase(DatBackgroundImage), ".swf") > -1 Then
+            If InStr(LCase(DatBackgroundImage), ".jpg") > 0 Or InStr(LCase(DatBackgroundImage), ".swf") > 0 Then
                 'SHOW Image
                 BackGroundImageForm.Close()
                 BackGroundImageForm = New BackGroundForm
@@ -176,8 +176,8 @@ Public Class Form1
             VideoFrame.Text = "Video Frame"
             AddVideoURL.Enabled = True
         ElseIf WholeDeal.MyVideo = True And VideoFrame.Visible = False Then
-            ' A frame being turned on takes its last saved position. InitEverything and
-            ' SetUpWebentation give every frame a default.
+            ' A frame being turned on takes its last saved position. InitEverything,
+            ' SetUpWebentation and SaveAndPreview give every hidden frame a default.
             VideoFrame.MdiParent = Me
             VideoFrame.Left = DatVideoLeft
             VideoFrame.Top = DatVideoTop
@@ -950,6 +950,12 @@ Public Class Form1
 
         WriteDataFile.Write(CurrentData)
         WriteDataFile.Close()
+        ' A hidden frame was written as 0: it takes its default place again, as in InitEverything.
+        If VideoFrame.Visible = False Then DatVideoTop = 125 : DatVideoLeft = 150
+        If SlidesFrame.Visible = False Then DatSlideTop = 150 : DatSlideLeft = 175
+        If Banner1Frame.Visible = False Then DatBanner1Top = 175 : DatBanner1Left = 200
+        If Banner2Frame.Visible = False Then DatBanner2Top = 200 : DatBanner2Left = 225
+        If ChatFrame.Visible = False Then DatChatTop = 225 : DatChatLeft = 250
         Me.Cursor = Cursors.Default
 
     End Sub
