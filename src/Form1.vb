@@ -126,9 +126,7 @@ Public Class Form1
         'Display DIalog
         If OpenFileDialog.ShowDialog() = DialogResult.OK Then
             'Fill Vars
-            Dim CDFileName
-            CDFileName = OpenFileDialog.FileName
-            ReadDatFile(CDFileName)
+            ReadDatFile(OpenFileDialog.FileName)
             'Create Screen
         End If
 
@@ -363,17 +361,17 @@ Public Class Form1
         Dim TestSlideTimes As String = ""
         Dim arrSlideTimes As Array
         ' FreeFile returns the next unused file number for FileOpen.
-        Dim Pos As Integer = FreeFile()
+        Dim FileNumber As Integer = FreeFile()
 
         Dim bytBuffer() As Byte
-        FileOpen(Pos, FileName, OpenMode.Binary)
-        ReDim bytBuffer((LOF(1) - 1))
-        FileGet(Pos, bytBuffer)
+        FileOpen(FileNumber, FileName, OpenMode.Binary)
+        ReDim bytBuffer((LOF(FileNumber) - 1))
+        FileGet(FileNumber, bytBuffer)
 
         ' SaveAndPreview writes the file with File.CreateText, which is UTF-8, so it is read back
         ' as UTF-8.
         MyString = System.Text.Encoding.UTF8.GetString(bytBuffer)
-        FileClose(Pos)
+        FileClose(FileNumber)
         ' The file names its background, slides and banners by name alone: they are found in its
         ' folder, as a Windows open dialog leaves it the current one.
         Directory.SetCurrentDirectory(Path.GetDirectoryName(Path.GetFullPath(FileName)))
@@ -523,8 +521,6 @@ Public Class Form1
     Sub SetUpWebentation()
         'ON ERROR Ignore
         On Error Resume Next
-        Dim SlideNameArray As Array
-        Dim SlideTimeArray As Array
         'NOW Setup Video
         If DatBackgroundImage.Length > 0 Then
             BackGroundImageForm.MdiParent = Me
@@ -630,11 +626,9 @@ Public Class Form1
     ''' </summary>
     Private Function GetFileName(ByVal thefullfilename As String) As String
         Dim portions
-        Dim filename As String = ""
 
         portions = Split(thefullfilename.Replace("/", "\"), "\")
-        filename = portions(UBound(portions))
-        GetFileName = filename
+        GetFileName = portions(UBound(portions))
     End Function
 
     ''' <summary>
@@ -717,7 +711,6 @@ Public Class Form1
         End If
 
         Dim MyCounter As Integer
-        Dim NewBackGroundImage As String
 
         If DatBackgroundImage.ToLower.IndexOf(".swf") > -1 Then
             Dim tmpimage As String
@@ -863,9 +856,6 @@ Public Class Form1
 
         Dim SlideStuff As String = ""
         Dim TimeStuff As String = ""
-        Dim tmpstuff As String = ""
-        Dim ThisSlide
-        Dim arrSlideNames As String()
 
         If SlidesFrame.Visible = True Then
             ' DatSlideNames holds time^name pairs. After this reverse the names sit at even
@@ -879,8 +869,7 @@ Public Class Form1
                 SlideStuff = SlideStuff & GetFileName(SlideNameArray(MyCounter)) & "^"
             Next
             For MyCounter = 1 To SlideNameArray.Length - 1 Step 2
-                ThisSlide = CStr(SlideNameArray(MyCounter))
-                TimeStuff = TimeStuff & ThisSlide.ToString & "^"
+                TimeStuff = TimeStuff & SlideNameArray(MyCounter) & "^"
             Next
             If TimeStuff.IndexOf("^") > -1 Then TimeStuff = TimeStuff.Substring(0, TimeStuff.Length - 1)
             If SlideStuff.IndexOf("^") > -1 Then SlideStuff = SlideStuff.Substring(0, SlideStuff.Length - 1)
@@ -1058,9 +1047,7 @@ Public Class Form1
 
         If OpenFileDialog.ShowDialog() = DialogResult.OK Then
             'Fill Vars
-            Dim CDFileName
-            CDFileName = OpenFileDialog.FileName
-            ReadDatFile(CDFileName)
+            ReadDatFile(OpenFileDialog.FileName)
             'Create Screen
         End If
     End Sub
@@ -1078,14 +1065,13 @@ Public Class Form1
     Sub UpdateMasterPlayer()
         Dim FileObject1 As StreamReader
         Dim FileObject As StreamWriter
-        Dim S1, S2, S3, S4, S5, CurrentData As String
+        Dim CurrentData As String
         ' Every failing step is skipped. If the template cannot be read, an empty
         ' masterplayer.html is still written.
         On Error Resume Next
         FileObject1 = New StreamReader(WebCast.LocalPath("c:\melsanex\install_files\mp2.mpf"))
         CurrentData = FileObject1.ReadToEnd()
         FileObject1.Close()
-        S1 = "<PARAM NAME=""filename"" VALUE=""" + DatVideoURL + """>"
         CurrentData = CurrentData.Replace("REPLACE-ME-SCR", DatVideoURL)
         CurrentData = CurrentData.Replace("REPLACE-ME-WIDTH", DatVideoWidth)
         CurrentData = CurrentData.Replace("REPLACE-ME-HEIGHT", DatVideoHeight)
@@ -1103,7 +1089,7 @@ Public Class Form1
     Sub UpdateFLV()
         Dim FileObject As StreamWriter
         Dim FileObject1 As StreamReader
-        Dim S1, S2, S3, S4, S5, CurrentData As String
+        Dim CurrentData As String
         On Error Resume Next
         FileObject1 = New StreamReader(WebCast.LocalPath("c:\melsanex\install_files\mp1.mpf"))
         CurrentData = FileObject1.ReadToEnd()
