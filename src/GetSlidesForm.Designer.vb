@@ -25,7 +25,7 @@ Partial Public Class GetSlidesForm
     Friend WithEvents DeleteSlide As System.Windows.Forms.Button
     Friend WithEvents OpenNewSlide As System.Windows.Forms.Button
     Friend WithEvents DeleteCancel As System.Windows.Forms.Button
-    Friend WithEvents SlowLiveSLide As System.Windows.Forms.CheckBox
+    Friend WithEvents SlowLiveSlide As System.Windows.Forms.CheckBox
     Friend WithEvents FastLiveSlide As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents SlideTimes As System.Windows.Forms.CheckBox
@@ -41,7 +41,7 @@ Partial Public Class GetSlidesForm
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
         Me.Label2 = New System.Windows.Forms.Label
         Me.DeleteCancel = New System.Windows.Forms.Button
-        Me.SlowLiveSLide = New System.Windows.Forms.CheckBox
+        Me.SlowLiveSlide = New System.Windows.Forms.CheckBox
         Me.FastLiveSlide = New System.Windows.Forms.CheckBox
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.AutoSlideTime = New System.Windows.Forms.TextBox
@@ -102,13 +102,13 @@ Partial Public Class GetSlidesForm
         Me.DeleteCancel.TabIndex = 8
         Me.DeleteCancel.Text = "Cancel"
         '
-        'SlowLiveSLide
+        'SlowLiveSlide
         '
-        Me.SlowLiveSLide.Location = New System.Drawing.Point(296, 40)
-        Me.SlowLiveSLide.Name = "SlowLiveSLide"
-        Me.SlowLiveSLide.Size = New System.Drawing.Size(168, 16)
-        Me.SlowLiveSLide.TabIndex = 9
-        Me.SlowLiveSLide.Text = "Live Slide ( low participation)"
+        Me.SlowLiveSlide.Location = New System.Drawing.Point(296, 40)
+        Me.SlowLiveSlide.Name = "SlowLiveSlide"
+        Me.SlowLiveSlide.Size = New System.Drawing.Size(168, 16)
+        Me.SlowLiveSlide.TabIndex = 9
+        Me.SlowLiveSlide.Text = "Live Slide ( low participation)"
         '
         'FastLiveSlide
         '
@@ -169,7 +169,7 @@ Partial Public Class GetSlidesForm
         Me.ControlBox = False
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.FastLiveSlide)
-        Me.Controls.Add(Me.SlowLiveSLide)
+        Me.Controls.Add(Me.SlowLiveSlide)
         Me.Controls.Add(Me.DeleteCancel)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.SlideList)

@@ -1,7 +1,6 @@
 Partial Public Class GetSlidesForm
     Inherits System.Windows.Forms.Form
     Public SlideNameArray As String
-    Dim TempSlideName
 
     Public IsSlowLiveSlide As String = CStr(False), IsFastLiveSlide As String = CStr(False), IsAutoSlide As String = CStr(False), IsSlideTime As String = CStr(False)
     Public MyPlayerPassword As String, MyPusherPassword As String
@@ -10,22 +9,22 @@ Partial Public Class GetSlidesForm
 
     Private Sub GetSlidesForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
-        Dim TempData, TempTime As String
+        Dim SlideTime, SlideName As String
         SlideList.Items.Clear()
         ' The string holds pairs as "time^name^time^name", with no trailing "^". The first token
         ' of each pair is the time, as Done writes it. For example, "0005^a.jpg^0010^b.swf" loads
         ' as "0005 a.jpg" and "0010 b.swf".
         While SlideNameArray.IndexOf("^") > -1
-            TempData = SlideNameArray.Substring(0, SlideNameArray.IndexOf("^"))
+            SlideTime = SlideNameArray.Substring(0, SlideNameArray.IndexOf("^"))
             SlideNameArray = SlideNameArray.Substring(SlideNameArray.IndexOf("^") + 1)
             If SlideNameArray.IndexOf("^") > -1 Then
-                TempTime = SlideNameArray.Substring(0, SlideNameArray.IndexOf("^"))
+                SlideName = SlideNameArray.Substring(0, SlideNameArray.IndexOf("^"))
                 SlideNameArray = SlideNameArray.Substring(SlideNameArray.IndexOf("^") + 1)
             Else
                 ' The last name has no "^" after it, so the rest of the string is taken.
-                TempTime = SlideNameArray
+                SlideName = SlideNameArray
             End If
-            SlideList.Items.Add(FormatData(TempData, TempTime))
+            SlideList.Items.Add(FormatData(SlideTime, SlideName))
         End While
 
         ' The mode flags hold the strings "True" or "False", and If converts them back to Boolean.
@@ -34,7 +33,7 @@ Partial Public Class GetSlidesForm
             AutoSlideTime.Enabled = False
         End If
         If IsSlowLiveSlide Then
-            SlowLiveSLide.Checked = True
+            SlowLiveSlide.Checked = True
             AutoSlideTime.Enabled = False
         End If
         If IsSlideTime Then
@@ -54,7 +53,7 @@ Partial Public Class GetSlidesForm
         JustOpening = False
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenNewSlide.Click
+    Private Sub OpenNewSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenNewSlide.Click
         On Error Resume Next
         Dim i As Integer = 0, FilesToWorkWith() As String, Filter As Object : Filter = "Image files (*.jpg)|*.jpg|"
         Filter = Filter & "Flash Movies (*.swf)|*.swf"
@@ -66,10 +65,9 @@ Partial Public Class GetSlidesForm
         End If
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             ' New slides start at time "0000" until the user double-clicks one to set its time.
-            Dim CurrentFile As Object, TimePart As Object = "0000"
+            Dim TimePart As Object = "0000"
             FilesToWorkWith = OpenFileDialog1.FileNames
             For i = 0 To FilesToWorkWith.Length - 1
-                CurrentFile = OpenFileDialog1.FileName
                 SlideList.Items.Add(FormatData(TimePart, FilesToWorkWith(i)))
             Next
         End If
@@ -152,7 +150,6 @@ Partial Public Class GetSlidesForm
         Dim ThisTime As New SlideTimeWindow
         Dim Tempdata, SlideTime, SlideName As String
         Tempdata = SlideList.SelectedItem
-        TempSlideName = SlideList.SelectedItem
         SlideTime = Tempdata.Substring(0, 4)
         SlideName = Tempdata.Substring(5)
         ' The item is removed and added again after editing so the sorted list puts it in its new
@@ -164,7 +161,6 @@ Partial Public Class GetSlidesForm
         SlideTime = ThisTime.SlideTime.Text
         ThisTime.Dispose()
         SlideList.Items.Add(FormatData(SlideTime, SlideName))
-        TempSlideName = FormatData(SlideTime, SlideName)
     End Sub
 
     Private Sub DeleteCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteCancel.Click
@@ -173,9 +169,9 @@ Partial Public Class GetSlidesForm
         Me.Close()
     End Sub
 
-    Private Sub LiveEvent_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlowLiveSLide.CheckedChanged
+    Private Sub SlowLiveSlide_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlowLiveSlide.CheckedChanged
         On Error Resume Next
-        If SlowLiveSLide.Checked = True Then
+        If SlowLiveSlide.Checked = True Then
             ' Unchecking the other boxes runs their handlers, and their Else branches set
             ' IsSlideTime to True. Because of that, this box's flags must be set after the
             ' unchecks.
@@ -203,7 +199,7 @@ Partial Public Class GetSlidesForm
         If FastLiveSlide.Checked Then
             ' The same order applies here: the other boxes are unchecked first, then this
             ' handler's own flags are set.
-            SlowLiveSLide.CheckState = CheckState.Unchecked
+            SlowLiveSlide.CheckState = CheckState.Unchecked
             SlideTimes.CheckState = CheckState.Unchecked
             AutoSlide.CheckState = CheckState.Unchecked
             IsSlowLiveSlide = False
@@ -225,7 +221,7 @@ Partial Public Class GetSlidesForm
         If SlideTimes.Checked = True Then
             ' The same order applies here: the other boxes are unchecked first, then this
             ' handler's own flags are set.
-            SlowLiveSLide.CheckState = CheckState.Unchecked
+            SlowLiveSlide.CheckState = CheckState.Unchecked
             FastLiveSlide.CheckState = CheckState.Unchecked
             AutoSlide.CheckState = CheckState.Unchecked
             IsAutoSlide = False
@@ -248,7 +244,7 @@ Partial Public Class GetSlidesForm
         If AutoSlide.Checked = True Then
             ' The same order applies here: the other boxes are unchecked first, then this
             ' handler's own flags are set. Only this mode enables the auto time box.
-            SlowLiveSLide.CheckState = CheckState.Unchecked
+            SlowLiveSlide.CheckState = CheckState.Unchecked
             FastLiveSlide.CheckState = CheckState.Unchecked
             SlideTimes.CheckState = CheckState.Unchecked
             IsAutoSlide = True

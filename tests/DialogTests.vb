@@ -106,11 +106,11 @@ Public Class DialogTests
     <Fact>
     Sub SlideModeBoxesExcludeEachOther()
         Dim s = Slides("")
-        Dim boxes = {s.SlideTimes, s.AutoSlide, s.SlowLiveSLide, s.FastLiveSlide}
+        Dim boxes = {s.SlideTimes, s.AutoSlide, s.SlowLiveSlide, s.FastLiveSlide}
         For Each box As CheckBox In boxes
             box.Checked = True
             Assert.Equal({box}, boxes.Where(Function(x) x.Checked).ToArray())
-            Assert.Equal({box Is s.SlideTimes, box Is s.AutoSlide, box Is s.SlowLiveSLide, box Is s.FastLiveSlide},
+            Assert.Equal({box Is s.SlideTimes, box Is s.AutoSlide, box Is s.SlowLiveSlide, box Is s.FastLiveSlide},
                          {CBool(s.IsSlideTime), CBool(s.IsAutoSlide), CBool(s.IsSlowLiveSlide), CBool(s.IsFastLiveSlide)})
             Assert.Equal(box Is s.AutoSlide, s.AutoSlideTime.Enabled)
         Next
