@@ -17,18 +17,18 @@ Public Class ComponentFrame
     ''' Fields show coordinates offset by 127 left and 90 top, and SetBounds adds them back, so Left
     ''' 0, Top 0 puts the window at screen (127, 90). Empty or non-numeric text makes CInt throw.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetButton.Click
-        Dim Top As Boolean
-        Dim Left As Boolean
+    Private Sub SetButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetButton.Click
+        Dim TopValid As Boolean
+        Dim LeftValid As Boolean
         ' Accepts Top of zero or more with Height under 500; Left and Width are checked the same
         ' way against 750.
         If (CInt(TopCoord.Text) + 90) > 89 And CInt(HeightCoord.Text) < 500 Then
-            Top = True
+            TopValid = True
         End If
         If (CInt(LeftCoord.Text) + 127) > 126 And CInt(WidthCoord.Text) < 750 Then
-            Left = True
+            LeftValid = True
         End If
-        If Top And Left Then
+        If TopValid And LeftValid Then
         SetBounds(CInt(LeftCoord.Text) + 127, CInt(TopCoord.Text) + 90, CInt(WidthCoord.Text), CInt(HeightCoord.Text))
         Else MsgBox("The coordinants or size ther you entered are invalid")
         End If
@@ -38,23 +38,23 @@ Public Class ComponentFrame
     ''' SetBounds raises this and SizeChanged, which rewrite the fields without the offsets.
     ''' </summary>
     Private Sub ComponentFrame_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LocationChanged
-        TopCoord.Text = CInt(Top - 90)
-        LeftCoord.Text = CInt(Left - 127)
-        WidthCoord.Text = CInt(Width)
-        HeightCoord.Text = CInt(Height)
-        Text = "(" & CInt(Top - 90) & "," & CInt(Left - 127) & ")" & "(" & CInt(Width) & "," & CInt(Height) & ")"
+        TopCoord.Text = Top - 90
+        LeftCoord.Text = Left - 127
+        WidthCoord.Text = Width
+        HeightCoord.Text = Height
+        Text = "(" & (Top - 90) & "," & (Left - 127) & ")" & "(" & Width & "," & Height & ")"
     End Sub
 
     Private Sub ComponentFrame_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
-        TopCoord.Text = CInt(Top - 90)
-        LeftCoord.Text = CInt(Left - 127)
-        WidthCoord.Text = CInt(Width)
-        HeightCoord.Text = CInt(Height)
-        Text = "(" & CInt(Top - 90) & "," & CInt(Left - 127) & ")" & "(" & CInt(Width) & "," & CInt(Height) & ")"
+        TopCoord.Text = Top - 90
+        LeftCoord.Text = Left - 127
+        WidthCoord.Text = Width
+        HeightCoord.Text = Height
+        Text = "(" & (Top - 90) & "," & (Left - 127) & ")" & "(" & Width & "," & Height & ")"
     End Sub
 
     Private Sub ComponentFrame_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
-        Text = "(" & CInt(Top - 90) & "," & CInt(Left - 127) & ")" & "(" & CInt(Width) & "," & CInt(Height) & ")"
+        Text = "(" & (Top - 90) & "," & (Left - 127) & ")" & "(" & Width & "," & Height & ")"
     End Sub
 
 End Class

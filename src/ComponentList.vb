@@ -19,7 +19,7 @@ Public Class ComponentList
     Public MyBanner1 As Boolean
     Public MyBanner2 As Boolean
     Public MyChat As Boolean
-    Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Banner1.CheckedChanged
+    Private Sub Banner1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Banner1.CheckedChanged
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

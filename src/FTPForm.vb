@@ -22,12 +22,9 @@ Partial Public Class FTPForm
         On Error Resume Next
         Dim ftp As New ChilkatFTPClass
         Dim i As Long
-        Dim resultFromDefaultDir As Boolean
+        Dim remoteDirExists As Boolean
         Dim Failed As Boolean
-        Dim defaultDir As String
         Dim remoteDirectory As String = ftpdirectory.Text
-
-        defaultDir = "c:\webcastmaker\webcasts\"
 
         txtProgress.Text = "Begin Transfer "
         txtProgress.Update()
@@ -52,11 +49,11 @@ Partial Public Class FTPForm
             txtProgress.Update()
             i = ftp.ChangeRemoteDir(remoteDirectory)
             If i = 1 Then
-                resultFromDefaultDir = True
+                remoteDirExists = True
                 i = ftp.DeleteMatching("*.*")
                 Failed = i < 0
             End If
-            If resultFromDefaultDir Then
+            If remoteDirExists Then
                 i = ftp.ChangeRemoteDir(remoteDirectory)
                 txtProgress.Text = "Updating files for  " & WebCast.WebName
                 txtProgress.Update()
